@@ -3,7 +3,7 @@ Imports System.Diagnostics.Debug
 ''' <summary>
 ''' Eine Taste der virtuellen Tastatur
 ''' </summary>
-<ComponentModel.TypeConverter(GetType(InputButtonConverter))> _
+<System.ComponentModel.TypeConverter(GetType(InputButtonConverter))> _
 Public Class InputButton
     Inherits System.Windows.Forms.GlobalizedPropertyGrid.GlobalizedObject
     ''' <summary>
@@ -17,6 +17,28 @@ Public Class InputButton
     ''' advances.
     ''' </summary>
     Public Shared m_IDCNT As Integer = 0
+
+    ''' <summary>
+    ''' A new key with the next ID and the values named by the DefaultValue attributes.
+    ''' </summary>
+    Public Sub New()
+        m_ID = GetID()
+        m_Size = New Size(24, 24)
+        m_AlphaBlend = 100
+        m_RenderText = True
+        m_Touchable = True
+        m_Navigatable = True
+        m_Type = InputButtonType.CharKey
+        m_ValueSystemKey = SystemKey.VK_RETURN
+        m_NextButton = -1
+        m_PrevButton = -1
+        m_UpButton = -1
+        m_DownButton = -1
+        m_Value = ""
+        m_ValueOnShift = ""
+        m_Text = ""
+        m_TextOnShift = ""
+    End Sub
     Public Sub New(ByVal dummy As Boolean)
         m_Dummy = True
     End Sub
@@ -380,7 +402,7 @@ Public Class InputButton
         Dim propID As Byte
         Dim val As Object = Nothing
         Dim ms As New System.IO.MemoryStream
-        ms.Write(arr, 0, arr.Length - 1)
+        ms.Write(arr, 0, arr.Length)
         ms.Seek(0, System.IO.SeekOrigin.Begin)
         Dim rd As New System.IO.BinaryReader(ms, System.Text.Encoding.Unicode)
         ' Records are read until the stream is exhausted. An ID with no matching Case is skipped.

@@ -17,7 +17,7 @@ Friend Class InputButtonCollectionConverter
     ''' <summary>
     ''' Konvertiert eine SkinTastendefinitionskollektion in einen String-Wert
     ''' </summary>
-    Public Overrides Function ConvertTo(ByVal context As ComponentModel.ITypeDescriptorContext, ByVal culture As System.Globalization.CultureInfo, ByVal value As Object, ByVal destType As System.Type) As Object
+    Public Overrides Function ConvertTo(ByVal context As System.ComponentModel.ITypeDescriptorContext, ByVal culture As System.Globalization.CultureInfo, ByVal value As Object, ByVal destType As System.Type) As Object
         ' A collection displays as one fixed localized label rather than a list of its keys. The
         ' individual keys are shown when the row is expanded. Only the exact type matches;
         ' subclasses fall through to the base converter.

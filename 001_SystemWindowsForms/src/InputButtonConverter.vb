@@ -18,7 +18,7 @@ Class InputButtonConverter
     ''' <summary>
     ''' Konvertiert eine Tastendefinition in einen String.
     ''' </summary>
-    Public Overrides Function ConvertTo(ByVal context As ComponentModel.ITypeDescriptorContext, ByVal culture As System.Globalization.CultureInfo, ByVal value As Object, ByVal destType As System.Type) As Object
+    Public Overrides Function ConvertTo(ByVal context As System.ComponentModel.ITypeDescriptorContext, ByVal culture As System.Globalization.CultureInfo, ByVal value As Object, ByVal destType As System.Type) As Object
         ' Reuses InputButton.ToString, so grid text matches it, including the removed-button label
         ' for placeholders. The exact type check sends subclasses to the base converter.
         If destType.Equals(GetType(String)) AndAlso value.GetType.Equals(GetType(InputButton)) Then

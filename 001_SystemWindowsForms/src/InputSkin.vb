@@ -307,7 +307,7 @@ Public Class InputSkin
         Dim BR As BinaryReader
         Dim val As Object = Nothing
         Reset()
-        MS.Write(arr, 0, arr.Length - 1)
+        MS.Write(arr, 0, arr.Length)
         MS.Seek(0, SeekOrigin.Begin)
         BR = New BinaryReader(MS, System.Text.Encoding.Unicode)
 

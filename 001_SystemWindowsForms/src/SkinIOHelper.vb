@@ -88,7 +88,7 @@ Public Class SkinIOHelper
                 If Len < 0 OrElse (rStream.BaseStream.CanSeek AndAlso Len > rStream.BaseStream.Length - rStream.BaseStream.Position) Then
                     Throw New EndOfStreamException()
                 End If
-                Dim Arr(Len) As Byte
+                Dim Arr(Len - 1) As Byte
                 rStream.Read(Arr, 0, Len)
                 VALUE = Arr
         End Select
