@@ -67,15 +67,34 @@ Public Class FrmMainTests
                        End Sub)
     End Sub
 
+    ''' <summary>
+    ''' The grid's row for the named property.
+    ''' </summary>
+    Private Function GridRow(ByVal grid As PropertyGrid, ByVal name As String) As GridItem
+        Dim root As GridItem = grid.SelectedGridItem
+        While root.Parent IsNot Nothing
+            root = root.Parent
+        End While
+        For Each row As GridItem In root.GridItems
+            If row.PropertyDescriptor.Name = name Then Return row
+        Next
+        Return Nothing
+    End Function
+
     <Fact>
     Public Sub NewEmptiesTheSkinAndShowsIt()
         WithMainWindow(Sub(form)
                            form.braneVia1.InputSystem.SkinName = "Dark"
                            form.AddKeyToolStripMenuItem.PerformClick()
+                           form.AddKeyToolStripMenuItem.PerformClick()
+                           form.RemoveKeyToolStripMenuItem.PerformClick()
+                           Assert.Equal(1, GridRow(form.PropertyGrid1, "Buttons").GridItems.Count)
                            form.NewToolStripMenuItem.PerformClick()
                            Assert.Equal(0, form.braneVia1.InputSystem.Buttons.Count)
                            Assert.Equal("", form.braneVia1.InputSystem.SkinName)
                            Assert.Same(form.braneVia1.InputSystem, form.PropertyGrid1.SelectedObject)
+                           ' The grid shows the emptied skin, not the rows it read before.
+                           Assert.Equal(0, GridRow(form.PropertyGrid1, "Buttons").GridItems.Count)
                        End Sub)
     End Sub
 

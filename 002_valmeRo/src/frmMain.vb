@@ -19,6 +19,7 @@ Public Class frmMain
     Private Sub ShowSkin()
         braneVia1.ClearSelection()
         PropertyGrid1.SelectedObject = braneVia1.InputSystem
+        PropertyGrid1.Refresh()
         braneVia1.Invalidate()
     End Sub
 
