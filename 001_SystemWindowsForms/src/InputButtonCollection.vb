@@ -68,7 +68,7 @@ Public Class InputButtonCollection
         Return System.ComponentModel.TypeDescriptor.GetEvents(Me, True)
     End Function
     Public Function GetEvents(ByVal attributes() As System.Attribute) As System.ComponentModel.EventDescriptorCollection Implements System.ComponentModel.ICustomTypeDescriptor.GetEvents
-        Return System.ComponentModel.TypeDescriptor.GetEvents(Me, True)
+        Return System.ComponentModel.TypeDescriptor.GetEvents(Me, attributes, True)
     End Function
     Public Function GetProperties() As System.ComponentModel.PropertyDescriptorCollection Implements System.ComponentModel.ICustomTypeDescriptor.GetProperties
         Return GetProperties(Nothing)

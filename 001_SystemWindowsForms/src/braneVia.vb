@@ -76,7 +76,7 @@ Partial Public Class braneVia
 
                     ' Identity matrix except the alpha factor, so only opacity changes. AlphaBlend
                     ' 40 draws pixels at 40% of their own alpha.
-                    Dim MatrixItems As Single()() = New Single()() {New Single() {1, 0, 0, 0, 0}, New Single() {0, 1, 0, 0, 0}, New Single() {0, 0, 1, 0, 0}, New Single() {0, 0, 0, ButtonObj.AlphaBlend / 100, 0}, New Single() {0, 0, 0, 0, 0, 1}}
+                    Dim MatrixItems As Single()() = New Single()() {New Single() {1, 0, 0, 0, 0}, New Single() {0, 1, 0, 0, 0}, New Single() {0, 0, 1, 0, 0}, New Single() {0, 0, 0, ButtonObj.AlphaBlend / 100, 0}, New Single() {0, 0, 0, 0, 1}}
                     Dim MatrixClass As New ColorMatrix(MatrixItems)
                     Dim AlphaAttributes As New ImageAttributes
                     Dim imgTemp As Bitmap
@@ -94,6 +94,8 @@ Partial Public Class braneVia
                                     0, 0, m_InputSkin.ButtonImage.Width, m_InputSkin.ButtonImage.Height,
                                     GraphicsUnit.Pixel,
                                     AlphaAttributes)
+                    imgTemp.Dispose()
+                    AlphaAttributes.Dispose()
 
                 End If
             End If
@@ -109,6 +111,9 @@ Partial Public Class braneVia
                 ' Text stays on one line and may run past the button's edges.
                 InputStringFmt.FormatFlags = StringFormatFlags.NoWrap Or StringFormatFlags.NoClip
                 Graph.DrawString(ButtonObj.Text, InputFont, InputBrush, InputTextRec, InputStringFmt)
+                InputFont.Dispose()
+                InputStringFmt.Dispose()
+                InputBrush.Dispose()
             End If
             ' Drawn after the text so the highlight covers it.
             If ButtonObj Is m_SelectedButton Then
@@ -131,6 +136,7 @@ Partial Public Class braneVia
                                    BtnRect,
                                    srcRect,
                                    GraphicsUnit.Pixel)
+                    imgTemp.Dispose()
                 End If
             End If
 
@@ -231,7 +237,7 @@ Partial Public Class braneVia
                               PixelFormat.Format24bppRgb)
         Dim Graph As Graphics = Graphics.FromImage(Bmp)
         Render(Graph, True)
-        Bmp.Save(FileName)
+        Bmp.Save(FileName, ImageFormat.Bmp)
         Bmp.Dispose()
         Graph.Dispose()
     End Sub
