@@ -38,7 +38,7 @@ Public Class CButtonProperties
 
     <System.ComponentModel.Category("Application"), _
     System.ComponentModel.Bindable(False), _
-    System.ComponentModel.DefaultValue("True"), _
+    System.ComponentModel.DefaultValue(False), _
     System.ComponentModel.Browsable(True), _
     System.ComponentModel.DesignOnly(False), _
     System.ComponentModel.ReadOnly(False), _
@@ -54,7 +54,7 @@ Public Class CButtonProperties
 
     <System.ComponentModel.Category("Application"), _
     System.ComponentModel.Bindable(False), _
-    System.ComponentModel.DefaultValue("0"), _
+    System.ComponentModel.DefaultValue(CShort(0)), _
     System.ComponentModel.Browsable(True), _
     System.ComponentModel.DesignOnly(False), _
     System.ComponentModel.ReadOnly(False), _
@@ -70,7 +70,7 @@ Public Class CButtonProperties
 
     <System.ComponentModel.Category("Application"), _
     System.ComponentModel.Bindable(False), _
-    System.ComponentModel.DefaultValue("0"), _
+    System.ComponentModel.DefaultValue(GetType(Deneme), "0"), _
     System.ComponentModel.Browsable(True), _
     System.ComponentModel.DesignOnly(False), _
     System.ComponentModel.ReadOnly(False), _
