@@ -231,7 +231,7 @@ Public Class InputButton
     ''' <summary>
     ''' Der Typ der Tastendefinition.
     ''' </summary>
-    <System.ComponentModel.DefaultValue(GetType(InputButtonType), "1")> _
+    <System.ComponentModel.DefaultValue(GetType(InputButtonType), "CharKey")> _
     Public Property [Type]() As InputButtonType
         Get
             Return m_Type

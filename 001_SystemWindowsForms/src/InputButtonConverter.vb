@@ -22,8 +22,7 @@ Class InputButtonConverter
         ' Reuses InputButton.ToString, so grid text matches it, including the removed-button label
         ' for placeholders. The exact type check sends subclasses to the base converter.
         If destType.Equals(GetType(String)) AndAlso value.GetType.Equals(GetType(InputButton)) Then
-            Dim btn As InputButton = DirectCast(value, InputButton)
-            Return btn.ToString
+            Return value.ToString
         Else
             Return MyBase.ConvertTo(context, culture, value, destType)
         End If

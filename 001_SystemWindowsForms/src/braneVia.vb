@@ -62,14 +62,10 @@ Partial Public Class braneVia
                 If m_InputSkin.ButtonImage Is Nothing Then
                     ' AlphaBlend is a percent: 50 gives 127.5, which rounds to even and becomes
                     ' 128. Values outside 0-100 make Color.FromArgb throw.
-                    Dim bpha As Integer = CType((ButtonObj.AlphaBlend / 100) * 255, Integer)
-                    Dim ArgbColor As Color = Color.FromArgb(bpha, m_InputSkin.ButtonColor)
+                    Dim Alpha As Integer = CType((ButtonObj.AlphaBlend / 100) * 255, Integer)
+                    Dim ArgbColor As Color = Color.FromArgb(Alpha, m_InputSkin.ButtonColor)
                     Dim InputBrush As New SolidBrush(ArgbColor)
-                    Dim ActualRect As New Rectangle(BtnRect.Location, BtnRect.Size)
-                    ActualRect.Width -= 1
-                    ActualRect.Height -= 1
-                    ActualRect = New Rectangle(ButtonObj.Position, ButtonObj.Size)
-                    Graph.FillRectangle(InputBrush, ActualRect)
+                    Graph.FillRectangle(InputBrush, BtnRect)
                     InputBrush.Dispose()
                 Else
 
@@ -80,12 +76,8 @@ Partial Public Class braneVia
                     Dim MatrixClass As New ColorMatrix(MatrixItems)
                     Dim AlphaAttributes As New ImageAttributes
                     Dim imgTemp As Bitmap
-                    Dim destPoint As New Point(0, 0)
-                    Dim srcRect As Rectangle
                     ' Works on a copy so MakeTransparent leaves the skin's image unchanged.
                     imgTemp = m_InputSkin.ButtonImage.Clone
-                    destPoint = New Point(0, 0)
-                    srcRect = New Rectangle(destPoint, m_InputSkin.ButtonImage.Size)
                     AlphaAttributes.SetColorMatrix(MatrixClass, ColorMatrixFlag.Default, ColorAdjustType.Bitmap)
                     imgTemp.MakeTransparent(m_InputSkin.ButtonImageTransparent)
                     ' The whole image is stretched into the button rectangle.
@@ -105,12 +97,11 @@ Partial Public Class braneVia
                 Dim InputFont As New Font("Verdana", m_InputSkin.TextSize, FontStyle.Regular, GraphicsUnit.Point)
                 Dim InputStringFmt As New StringFormat
                 Dim InputBrush As New SolidBrush(m_InputSkin.TextColor)
-                Dim InputTextRec As New Rectangle(BtnRect.Location, BtnRect.Size)
                 InputStringFmt.Alignment = StringAlignment.Center
                 InputStringFmt.LineAlignment = StringAlignment.Center
                 ' Text stays on one line and may run past the button's edges.
                 InputStringFmt.FormatFlags = StringFormatFlags.NoWrap Or StringFormatFlags.NoClip
-                Graph.DrawString(ButtonObj.Text, InputFont, InputBrush, InputTextRec, InputStringFmt)
+                Graph.DrawString(ButtonObj.Text, InputFont, InputBrush, BtnRect, InputStringFmt)
                 InputFont.Dispose()
                 InputStringFmt.Dispose()
                 InputBrush.Dispose()
@@ -120,15 +111,13 @@ Partial Public Class braneVia
                 If m_InputSkin.SelectionImage Is Nothing Then
                     ' Alpha 100 of 255, about 39% blue.
                     Dim TransparentBlueBrush As New SolidBrush(Color.FromArgb(100, 0, 0, 255))
-                    Dim SelectionRect As New Rectangle(BtnRect.Location, BtnRect.Size)
-                    Graph.FillRectangle(TransparentBlueBrush, SelectionRect)
+                    Graph.FillRectangle(TransparentBlueBrush, BtnRect)
                     TransparentBlueBrush.Dispose()
                 Else
                     Dim imgTemp As Bitmap
                     Dim destPoint As New Point(0, 0)
                     Dim srcRect As Rectangle
                     imgTemp = m_InputSkin.SelectionImage.Clone
-                    destPoint = New Point(0, 0)
                     srcRect = New Rectangle(destPoint, m_InputSkin.SelectionImage.Size)
                     imgTemp.MakeTransparent(m_InputSkin.SelectionImageTransparent)
 
@@ -211,10 +200,10 @@ Partial Public Class braneVia
     ''' </summary>
     Private Function FindButton(ByVal x As Int32, ByVal y As Int32) As Object
         For index As Int32 = m_InputSkin.Buttons.Count - 1 To 0 Step -1
-            Dim m_Button As InputButton = m_InputSkin.Buttons(index)
-            Dim BtnRect As New Rectangle(m_Button.Position, m_Button.Size)
+            Dim ButtonObj As InputButton = m_InputSkin.Buttons(index)
+            Dim BtnRect As New Rectangle(ButtonObj.Position, ButtonObj.Size)
             If x >= BtnRect.X And x <= BtnRect.Right AndAlso y >= BtnRect.Y And y <= BtnRect.Bottom Then
-                Return m_Button
+                Return ButtonObj
             End If
         Next
         Return Nothing
